@@ -131,8 +131,13 @@ Public Class frmMain
                                              Nothing, _
                                              Globalization.DateTimeStyles.None, result) Then
                     ' The parsed value has an unspecified kind, so it is applied as local time.
-                    File.SetLastWriteTime(ls1.Items.Item(i).ToString, result)
-                    prevedeno += 1
+                    ' A photo whose date can't be set (read-only, locked) counts as not converted.
+                    Try
+                        File.SetLastWriteTime(ls1.Items.Item(i).ToString, result)
+                        prevedeno += 1
+                    Catch ex As Exception
+                        neprevedeno += 1
+                    End Try
                 Else
                     neprevedeno += 1
                 End If

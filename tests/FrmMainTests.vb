@@ -85,12 +85,20 @@ Public Class FrmMainTests
         Dim dated As String = Photo("dated.jpg", "dated.jpg")
         Dim undated As String = Photo("undated.jpg", "undated.jpg")
         Dim before As DateTime = File.GetLastWriteTime(undated)
+        ' A dated photo whose date can't be changed: immutable, as a locked or read-only file.
+        Dim locked As String = Photo("locked.jpg", "dated.jpg")
+        Process.Start("chattr", "+i " & locked).WaitForExit()
         Dim f As frmMain = Open(dir)
-        f.cbStart.PerformClick()
+        Try
+            f.cbStart.PerformClick()
+        Finally
+            Process.Start("chattr", "-i " & locked).WaitForExit()
+        End Try
         Assert.Equal(New DateTime(2001, 2, 3, 4, 5, 6, DateTimeKind.Local), File.GetLastWriteTime(dated))
         Assert.Equal(before, File.GetLastWriteTime(undated))
         Assert.Equal("1", f.lbPrevedeno.Text)
-        Assert.Equal("1", f.lbNeprevedeno.Text)
+        Assert.Equal("2", f.lbNeprevedeno.Text)
+        Assert.Equal(Cursors.Default, f.Cursor)
         Assert.Equal(Color.Red, f.lbNeprevedeno.ForeColor)
         Assert.False(f.cbStart.Visible)
         Assert.True(f.cbKonec.Visible)
