@@ -29,6 +29,8 @@ Public Class frmMain
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString, "Info - " & MethodBase.GetCurrentMethod().Name)
+        Finally
+            If BM Is Nothing = False Then BM.Dispose()
         End Try
         Return ""
     End Function
@@ -110,6 +112,8 @@ Public Class frmMain
         Dim i As Integer = 0
         ' Hiding Start prevents a second run; only Konec is offered afterwards.
         cbStart.Visible = False
+        ' No folder may be dropped while the list is being converted.
+        lbInfo.AllowDrop = False
         pb1.Visible = True
         Me.Cursor = Cursors.WaitCursor
         pb1.Value = 0
@@ -150,6 +154,7 @@ Public Class frmMain
         Next
         Me.Cursor = Cursors.Default
         pb1.Visible = False
+        lbInfo.AllowDrop = True
         cbKonec.Visible = True
     End Sub
 
