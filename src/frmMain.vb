@@ -77,7 +77,7 @@ Public Class frmMain
         MessageBox.Show("Hersteller: " & udaj, "Info")
     End Sub
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         fillwithpath(My.Computer.FileSystem.CurrentDirectory)
         Me.CenterToScreen()
     End Sub
@@ -182,7 +182,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub ListBox1_DragDrop(sender As Object, e As DragEventArgs) Handles lsFail.DragDrop
+    Private Sub lsFail_DragDrop(sender As Object, e As DragEventArgs) Handles lsFail.DragDrop
 
     End Sub
 
@@ -201,7 +201,7 @@ Public Class frmMain
         e.Effect = DragDropEffects.Link
     End Sub
 
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles tmrRoll.Tick
+    Private Sub tmrRoll_Tick(sender As Object, e As EventArgs) Handles tmrRoll.Tick
         lbRoll.Left = lbRoll.Left - 5
         ' Once the label has scrolled fully past the left edge, it restarts at the form's right
         ' edge.
