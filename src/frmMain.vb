@@ -28,7 +28,7 @@ Public Class frmMain
                 End If
             End If
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString, "Info - " & MethodBase.GetCurrentMethod().Name)
+            MessageBox.Show(ex.Message, "Info - " & MethodBase.GetCurrentMethod().Name)
         Finally
             If BM Is Nothing = False Then BM.Dispose()
         End Try
@@ -40,7 +40,7 @@ Public Class frmMain
     ''' </summary>
     Private Function GetExifData_GetDateTime(Filename As String) As String
         Dim BM As Bitmap
-        Dim i As Integer = 15
+        Dim i As Integer
         Dim PropItems() As PropertyItem
         Dim words As ASCIIEncoding
         Try
@@ -55,10 +55,8 @@ Public Class frmMain
                         ' date-time of this shape is taken, and the first one in property order
                         ' wins.
                         If System.Text.RegularExpressions.Regex.IsMatch(s, "[0-9]{4}:[0-9]{2}:[0-9]{2} [0-9]{2}:[0-9]{2}:[0-9]{2}") = True Then
-                            i = i
-                            Dim t As String = words.GetString(PropItems(i).Value)
                             BM.Dispose()
-                            Return t
+                            Return s
                         End If
                     Next
                     BM.Dispose()
@@ -73,7 +71,7 @@ Public Class frmMain
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
 
-        Dim udaj As String = GetExifData_GetManufacturer((TextBox1.Text))
+        Dim udaj As String = GetExifData_GetManufacturer(TextBox1.Text)
         MessageBox.Show("Hersteller: " & udaj, "Info")
     End Sub
 
@@ -85,7 +83,7 @@ Public Class frmMain
 
         ls1.Items.Clear()
         For i = 0 To My.Computer.FileSystem.GetFiles(path).Count - 1
-            Dim s As String = My.Computer.FileSystem.GetFiles(path).Item(i).ToString()
+            Dim s As String = My.Computer.FileSystem.GetFiles(path).Item(i)
             ' Compares the last four characters case-insensitively, so only ".jpg" names are
             ' listed; for a length of 10, Mid starts at 7.
             If Mid(s, s.Length - 3).ToLower = ".jpg" Then ls1.Items.Add(s)
@@ -126,7 +124,6 @@ Public Class frmMain
                 neprevedeno += 1
                 lbNeprevedeno.ForeColor = Color.Red
             Else
-                tmp = Mid(tmp, 1, tmp.Length)
                 ' EXIF ASCII values end with a NUL byte, so a 20-character value becomes the 19
                 ' characters the format expects.
                 zeit = Mid(tmp, 1, tmp.Length - 1)
